@@ -75,7 +75,7 @@ Public Class ActionSwitch
             Me.TableLayoutPanel1.Controls.Clear()
             SonicAddresses = New Collection(Of AddressLabelPair)
             ' Each line of the resource gives one address and label, and becomes one row.
-            For Each Str As String In My.Resources.SonicActionAddresses.Split(vbCrLf)
+            For Each Str As String In Split(My.Resources.SonicActionAddresses, vbCrLf)
                 SonicAddresses.Add(New AddressLabelPair(Str))
             Next
 
@@ -88,7 +88,7 @@ Public Class ActionSwitch
                 With ComboBox.Items
                     ' An item's position is the byte value it stands for, so this list must keep
                     ' that order and have an entry for every byte found at these addresses.
-                    .AddRange(My.Resources.SonicActionList.Split(vbCrLf))
+                    .AddRange(Split(My.Resources.SonicActionList, vbCrLf))
                 End With
                 'Have the combobox represent the current value of
                 'the byte being overwriten
@@ -113,7 +113,7 @@ Public Class ActionSwitch
             Me.TableLayoutPanel2.SuspendLayout()
             Me.TableLayoutPanel2.Controls.Clear()
             TailsAddresses = New Collection(Of AddressLabelPair)
-            For Each Str As String In My.Resources.TailsActionAddresses.Split(vbCrLf)
+            For Each Str As String In Split(My.Resources.TailsActionAddresses, vbCrLf)
                 TailsAddresses.Add(New AddressLabelPair(Str))
             Next
 
@@ -124,7 +124,7 @@ Public Class ActionSwitch
                 ComboBox.Dock = DockStyle.Fill
                 'Add names to comboboxes
                 With ComboBox.Items
-                    .AddRange(My.Resources.TailsActionList.Split(vbCrLf))
+                    .AddRange(Split(My.Resources.TailsActionList, vbCrLf))
                 End With
                 'Have the combobox represent the current value of
                 'the byte being overwriten
@@ -141,6 +141,134 @@ Public Class ActionSwitch
                 Me.TableLayoutPanel2.Controls.Add(Label, 0, x)
             Next
             Me.TableLayoutPanel2.ResumeLayout()
+
+            Me.TableLayoutPanel3.SuspendLayout()
+            Me.TableLayoutPanel3.Controls.Clear()
+            KnuxAddresses = New Collection(Of AddressLabelPair)
+            For Each Str As String In Split(My.Resources.KnuxActionAddresses, vbCrLf)
+                KnuxAddresses.Add(New AddressLabelPair(Str))
+            Next
+
+            For x As Integer = 0 To KnuxAddresses.Count - 1
+                '1 ComboBox
+                Dim ComboBox As New ComboBox
+                ComboBox.DropDownStyle = ComboBoxStyle.DropDownList
+                ComboBox.Dock = DockStyle.Fill
+                'Add names to comboboxes
+                With ComboBox.Items
+                    .AddRange(Split(My.Resources.KnuxActionList, vbCrLf))
+                End With
+                'Have the combobox represent the current value of
+                'the byte being overwriten
+                ComboBox.SelectedIndex = ObjHost.file(ObjHost.AdjustEU(KnuxAddresses(x).Address, 80))
+                AddHandler ComboBox.SelectedIndexChanged, AddressOf Combobox_SelectedIndexChanged_K
+                Me.TableLayoutPanel3.Controls.Add(ComboBox, 1, x)
+
+                '2 Label
+                Dim Label As New Label
+                Label.Text = KnuxAddresses(x).Label + ":"
+                Label.AutoEllipsis = True
+                Label.TextAlign = ContentAlignment.BottomLeft
+                Label.Dock = DockStyle.Fill
+                Me.TableLayoutPanel3.Controls.Add(Label, 0, x)
+            Next
+            Me.TableLayoutPanel3.ResumeLayout()
+
+            Me.TableLayoutPanel4.SuspendLayout()
+            Me.TableLayoutPanel4.Controls.Clear()
+            AmyAddresses = New Collection(Of AddressLabelPair)
+            For Each Str As String In Split(My.Resources.AmyActionAddresses, vbCrLf)
+                AmyAddresses.Add(New AddressLabelPair(Str))
+            Next
+
+            For x As Integer = 0 To AmyAddresses.Count - 1
+                '1 ComboBox
+                Dim ComboBox As New ComboBox
+                ComboBox.DropDownStyle = ComboBoxStyle.DropDownList
+                ComboBox.Dock = DockStyle.Fill
+                'Add names to comboboxes
+                With ComboBox.Items
+                    .AddRange(Split(My.Resources.AmyActionList, vbCrLf))
+                End With
+                'Have the combobox represent the current value of
+                'the byte being overwriten
+                ComboBox.SelectedIndex = ObjHost.file(ObjHost.AdjustEU(AmyAddresses(x).Address, 80))
+                AddHandler ComboBox.SelectedIndexChanged, AddressOf Combobox_SelectedIndexChanged_A
+                Me.TableLayoutPanel4.Controls.Add(ComboBox, 1, x)
+
+                '2 Label
+                Dim Label As New Label
+                Label.Text = AmyAddresses(x).Label + ":"
+                Label.AutoEllipsis = True
+                Label.TextAlign = ContentAlignment.BottomLeft
+                Label.Dock = DockStyle.Fill
+                Me.TableLayoutPanel4.Controls.Add(Label, 0, x)
+            Next
+            Me.TableLayoutPanel4.ResumeLayout()
+
+            Me.TableLayoutPanel5.SuspendLayout()
+            Me.TableLayoutPanel5.Controls.Clear()
+            GammaAddresses = New Collection(Of AddressLabelPair)
+            For Each Str As String In Split(My.Resources.GammaActionAddresses, vbCrLf)
+                GammaAddresses.Add(New AddressLabelPair(Str))
+            Next
+
+            For x As Integer = 0 To GammaAddresses.Count - 1
+                '1 ComboBox
+                Dim ComboBox As New ComboBox
+                ComboBox.DropDownStyle = ComboBoxStyle.DropDownList
+                ComboBox.Dock = DockStyle.Fill
+                'Add names to comboboxes
+                With ComboBox.Items
+                    .AddRange(Split(My.Resources.GammaActionList, vbCrLf))
+                End With
+                'Have the combobox represent the current value of
+                'the byte being overwriten
+                ComboBox.SelectedIndex = ObjHost.file(ObjHost.AdjustEU(GammaAddresses(x).Address, 80))
+                AddHandler ComboBox.SelectedIndexChanged, AddressOf Combobox_SelectedIndexChanged_E
+                Me.TableLayoutPanel5.Controls.Add(ComboBox, 1, x)
+
+                '2 Label
+                Dim Label As New Label
+                Label.Text = GammaAddresses(x).Label + ":"
+                Label.AutoEllipsis = True
+                Label.TextAlign = ContentAlignment.BottomLeft
+                Label.Dock = DockStyle.Fill
+                Me.TableLayoutPanel5.Controls.Add(Label, 0, x)
+            Next
+            Me.TableLayoutPanel5.ResumeLayout()
+
+            Me.TableLayoutPanel6.SuspendLayout()
+            Me.TableLayoutPanel6.Controls.Clear()
+            BigAddresses = New Collection(Of AddressLabelPair)
+            For Each Str As String In Split(My.Resources.BigActionAddresses, vbCrLf)
+                BigAddresses.Add(New AddressLabelPair(Str))
+            Next
+
+            For x As Integer = 0 To BigAddresses.Count - 1
+                '1 ComboBox
+                Dim ComboBox As New ComboBox
+                ComboBox.DropDownStyle = ComboBoxStyle.DropDownList
+                ComboBox.Dock = DockStyle.Fill
+                'Add names to comboboxes
+                With ComboBox.Items
+                    .AddRange(Split(My.Resources.BigActionList, vbCrLf))
+                End With
+                'Have the combobox represent the current value of
+                'the byte being overwriten
+                ComboBox.SelectedIndex = ObjHost.file(ObjHost.AdjustEU(BigAddresses(x).Address, 80))
+                AddHandler ComboBox.SelectedIndexChanged, AddressOf Combobox_SelectedIndexChanged_B
+                Me.TableLayoutPanel6.Controls.Add(ComboBox, 1, x)
+
+                '2 Label
+                Dim Label As New Label
+                Label.Text = BigAddresses(x).Label + ":"
+                Label.AutoEllipsis = True
+                Label.TextAlign = ContentAlignment.BottomLeft
+                Label.Dock = DockStyle.Fill
+                Me.TableLayoutPanel6.Controls.Add(Label, 0, x)
+            Next
+            Me.TableLayoutPanel6.ResumeLayout()
             Me.ResumeLayout()
         End If
     End Sub
