@@ -13,7 +13,7 @@ namespace Host
     public class Host : Form, IHost
     {
         readonly bool eu;
-        readonly ToolStripMenuItem plugins = new ToolStripMenuItem("&Plugins");
+        readonly ToolStripMenuItem pluginMenu = new ToolStripMenuItem("&Plugins");
         readonly Dictionary<Form, ToolStripMenuItem> items = new Dictionary<Form, ToolStripMenuItem>();
         public readonly IPlugin[] Plugins = { new PhysicsEditor.PhysicsEditor(), new ActionSwitch.ActionSwitch() };
 
@@ -27,7 +27,7 @@ namespace Host
             ToolStripMenuItem fileMenu = new ToolStripMenuItem("&File");
             fileMenu.DropDownItems.Add("&Save", null, (sender, e) => File.WriteAllBytes(filename, file));
             MainMenuStrip = new MenuStrip();
-            MainMenuStrip.Items.AddRange(new ToolStripItem[] { fileMenu, plugins });
+            MainMenuStrip.Items.AddRange(new ToolStripItem[] { fileMenu, pluginMenu });
             Controls.Add(MainMenuStrip);
 
             foreach (IPlugin plugin in Plugins)
@@ -43,7 +43,7 @@ namespace Host
                 item.Checked = true;
             };
             items[form] = item;
-            plugins.DropDownItems.Add(item);
+            pluginMenu.DropDownItems.Add(item);
         }
 
         public void UncheckMenuItem(Form form)
