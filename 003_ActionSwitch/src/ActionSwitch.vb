@@ -69,208 +69,61 @@ Public Class ActionSwitch
     Private Sub ActionSwitch_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible Then
             Me.SuspendLayout()
-
-            Me.TableLayoutPanel1.SuspendLayout()
             ' The rows are rebuilt on each show, so every box reflects the file as it is now.
-            Me.TableLayoutPanel1.Controls.Clear()
-            SonicAddresses = New Collection(Of AddressLabelPair)
-            ' Each line of the resource gives one address and label, and becomes one row.
-            For Each Str As String In Split(My.Resources.SonicActionAddresses, vbCrLf)
-                SonicAddresses.Add(New AddressLabelPair(Str))
-            Next
-
-            For x As Integer = 0 To SonicAddresses.Count - 1
-                '1 ComboBox
-                Dim ComboBox As New ComboBox
-                ComboBox.DropDownStyle = ComboBoxStyle.DropDownList
-                ComboBox.Dock = DockStyle.Fill
-                'Add names to comboboxes
-                With ComboBox.Items
-                    ' An item's position is the byte value it stands for, so this list must keep
-                    ' that order and have an entry for every byte found at these addresses.
-                    .AddRange(Split(My.Resources.SonicActionList, vbCrLf))
-                End With
-                'Have the combobox represent the current value of
-                'the byte being overwriten
-                ComboBox.SelectedIndex = ObjHost.file(ObjHost.AdjustEU(SonicAddresses(x).Address, 80))
-                ' The handler is attached only after the starting selection is set, so showing the
-                ' file's current byte does not write it back.
-                AddHandler ComboBox.SelectedIndexChanged, AddressOf Combobox_SelectedIndexChanged_S
-                ' The combobox goes in row x, column 1, so GetRow in the handler returns the index
-                ' of its address.
-                Me.TableLayoutPanel1.Controls.Add(ComboBox, 1, x)
-
-                '2 Label
-                Dim Label As New Label
-                Label.Text = SonicAddresses(x).Label + ":"
-                Label.AutoEllipsis = True
-                Label.TextAlign = ContentAlignment.BottomLeft
-                Label.Dock = DockStyle.Fill
-                Me.TableLayoutPanel1.Controls.Add(Label, 0, x)
-            Next
-            Me.TableLayoutPanel1.ResumeLayout()
-
-            Me.TableLayoutPanel2.SuspendLayout()
-            Me.TableLayoutPanel2.Controls.Clear()
-            TailsAddresses = New Collection(Of AddressLabelPair)
-            For Each Str As String In Split(My.Resources.TailsActionAddresses, vbCrLf)
-                TailsAddresses.Add(New AddressLabelPair(Str))
-            Next
-
-            For x As Integer = 0 To TailsAddresses.Count - 1
-                '1 ComboBox
-                Dim ComboBox As New ComboBox
-                ComboBox.DropDownStyle = ComboBoxStyle.DropDownList
-                ComboBox.Dock = DockStyle.Fill
-                'Add names to comboboxes
-                With ComboBox.Items
-                    .AddRange(Split(My.Resources.TailsActionList, vbCrLf))
-                End With
-                'Have the combobox represent the current value of
-                'the byte being overwriten
-                ComboBox.SelectedIndex = ObjHost.file(ObjHost.AdjustEU(TailsAddresses(x).Address, 80))
-                AddHandler ComboBox.SelectedIndexChanged, AddressOf Combobox_SelectedIndexChanged_T
-                Me.TableLayoutPanel2.Controls.Add(ComboBox, 1, x)
-
-                '2 Label
-                Dim Label As New Label
-                Label.Text = TailsAddresses(x).Label + ":"
-                Label.AutoEllipsis = True
-                Label.TextAlign = ContentAlignment.BottomLeft
-                Label.Dock = DockStyle.Fill
-                Me.TableLayoutPanel2.Controls.Add(Label, 0, x)
-            Next
-            Me.TableLayoutPanel2.ResumeLayout()
-
-            Me.TableLayoutPanel3.SuspendLayout()
-            Me.TableLayoutPanel3.Controls.Clear()
-            KnuxAddresses = New Collection(Of AddressLabelPair)
-            For Each Str As String In Split(My.Resources.KnuxActionAddresses, vbCrLf)
-                KnuxAddresses.Add(New AddressLabelPair(Str))
-            Next
-
-            For x As Integer = 0 To KnuxAddresses.Count - 1
-                '1 ComboBox
-                Dim ComboBox As New ComboBox
-                ComboBox.DropDownStyle = ComboBoxStyle.DropDownList
-                ComboBox.Dock = DockStyle.Fill
-                'Add names to comboboxes
-                With ComboBox.Items
-                    .AddRange(Split(My.Resources.KnuxActionList, vbCrLf))
-                End With
-                'Have the combobox represent the current value of
-                'the byte being overwriten
-                ComboBox.SelectedIndex = ObjHost.file(ObjHost.AdjustEU(KnuxAddresses(x).Address, 80))
-                AddHandler ComboBox.SelectedIndexChanged, AddressOf Combobox_SelectedIndexChanged_K
-                Me.TableLayoutPanel3.Controls.Add(ComboBox, 1, x)
-
-                '2 Label
-                Dim Label As New Label
-                Label.Text = KnuxAddresses(x).Label + ":"
-                Label.AutoEllipsis = True
-                Label.TextAlign = ContentAlignment.BottomLeft
-                Label.Dock = DockStyle.Fill
-                Me.TableLayoutPanel3.Controls.Add(Label, 0, x)
-            Next
-            Me.TableLayoutPanel3.ResumeLayout()
-
-            Me.TableLayoutPanel4.SuspendLayout()
-            Me.TableLayoutPanel4.Controls.Clear()
-            AmyAddresses = New Collection(Of AddressLabelPair)
-            For Each Str As String In Split(My.Resources.AmyActionAddresses, vbCrLf)
-                AmyAddresses.Add(New AddressLabelPair(Str))
-            Next
-
-            For x As Integer = 0 To AmyAddresses.Count - 1
-                '1 ComboBox
-                Dim ComboBox As New ComboBox
-                ComboBox.DropDownStyle = ComboBoxStyle.DropDownList
-                ComboBox.Dock = DockStyle.Fill
-                'Add names to comboboxes
-                With ComboBox.Items
-                    .AddRange(Split(My.Resources.AmyActionList, vbCrLf))
-                End With
-                'Have the combobox represent the current value of
-                'the byte being overwriten
-                ComboBox.SelectedIndex = ObjHost.file(ObjHost.AdjustEU(AmyAddresses(x).Address, 80))
-                AddHandler ComboBox.SelectedIndexChanged, AddressOf Combobox_SelectedIndexChanged_A
-                Me.TableLayoutPanel4.Controls.Add(ComboBox, 1, x)
-
-                '2 Label
-                Dim Label As New Label
-                Label.Text = AmyAddresses(x).Label + ":"
-                Label.AutoEllipsis = True
-                Label.TextAlign = ContentAlignment.BottomLeft
-                Label.Dock = DockStyle.Fill
-                Me.TableLayoutPanel4.Controls.Add(Label, 0, x)
-            Next
-            Me.TableLayoutPanel4.ResumeLayout()
-
-            Me.TableLayoutPanel5.SuspendLayout()
-            Me.TableLayoutPanel5.Controls.Clear()
-            GammaAddresses = New Collection(Of AddressLabelPair)
-            For Each Str As String In Split(My.Resources.GammaActionAddresses, vbCrLf)
-                GammaAddresses.Add(New AddressLabelPair(Str))
-            Next
-
-            For x As Integer = 0 To GammaAddresses.Count - 1
-                '1 ComboBox
-                Dim ComboBox As New ComboBox
-                ComboBox.DropDownStyle = ComboBoxStyle.DropDownList
-                ComboBox.Dock = DockStyle.Fill
-                'Add names to comboboxes
-                With ComboBox.Items
-                    .AddRange(Split(My.Resources.GammaActionList, vbCrLf))
-                End With
-                'Have the combobox represent the current value of
-                'the byte being overwriten
-                ComboBox.SelectedIndex = ObjHost.file(ObjHost.AdjustEU(GammaAddresses(x).Address, 80))
-                AddHandler ComboBox.SelectedIndexChanged, AddressOf Combobox_SelectedIndexChanged_E
-                Me.TableLayoutPanel5.Controls.Add(ComboBox, 1, x)
-
-                '2 Label
-                Dim Label As New Label
-                Label.Text = GammaAddresses(x).Label + ":"
-                Label.AutoEllipsis = True
-                Label.TextAlign = ContentAlignment.BottomLeft
-                Label.Dock = DockStyle.Fill
-                Me.TableLayoutPanel5.Controls.Add(Label, 0, x)
-            Next
-            Me.TableLayoutPanel5.ResumeLayout()
-
-            Me.TableLayoutPanel6.SuspendLayout()
-            Me.TableLayoutPanel6.Controls.Clear()
-            BigAddresses = New Collection(Of AddressLabelPair)
-            For Each Str As String In Split(My.Resources.BigActionAddresses, vbCrLf)
-                BigAddresses.Add(New AddressLabelPair(Str))
-            Next
-
-            For x As Integer = 0 To BigAddresses.Count - 1
-                '1 ComboBox
-                Dim ComboBox As New ComboBox
-                ComboBox.DropDownStyle = ComboBoxStyle.DropDownList
-                ComboBox.Dock = DockStyle.Fill
-                'Add names to comboboxes
-                With ComboBox.Items
-                    .AddRange(Split(My.Resources.BigActionList, vbCrLf))
-                End With
-                'Have the combobox represent the current value of
-                'the byte being overwriten
-                ComboBox.SelectedIndex = ObjHost.file(ObjHost.AdjustEU(BigAddresses(x).Address, 80))
-                AddHandler ComboBox.SelectedIndexChanged, AddressOf Combobox_SelectedIndexChanged_B
-                Me.TableLayoutPanel6.Controls.Add(ComboBox, 1, x)
-
-                '2 Label
-                Dim Label As New Label
-                Label.Text = BigAddresses(x).Label + ":"
-                Label.AutoEllipsis = True
-                Label.TextAlign = ContentAlignment.BottomLeft
-                Label.Dock = DockStyle.Fill
-                Me.TableLayoutPanel6.Controls.Add(Label, 0, x)
-            Next
-            Me.TableLayoutPanel6.ResumeLayout()
+            SonicAddresses = FillPanel(Me.TableLayoutPanel1, My.Resources.SonicActionAddresses, My.Resources.SonicActionList, AddressOf Combobox_SelectedIndexChanged_S)
+            TailsAddresses = FillPanel(Me.TableLayoutPanel2, My.Resources.TailsActionAddresses, My.Resources.TailsActionList, AddressOf Combobox_SelectedIndexChanged_T)
+            KnuxAddresses = FillPanel(Me.TableLayoutPanel3, My.Resources.KnuxActionAddresses, My.Resources.KnuxActionList, AddressOf Combobox_SelectedIndexChanged_K)
+            AmyAddresses = FillPanel(Me.TableLayoutPanel4, My.Resources.AmyActionAddresses, My.Resources.AmyActionList, AddressOf Combobox_SelectedIndexChanged_A)
+            GammaAddresses = FillPanel(Me.TableLayoutPanel5, My.Resources.GammaActionAddresses, My.Resources.GammaActionList, AddressOf Combobox_SelectedIndexChanged_E)
+            BigAddresses = FillPanel(Me.TableLayoutPanel6, My.Resources.BigActionAddresses, My.Resources.BigActionList, AddressOf Combobox_SelectedIndexChanged_B)
             Me.ResumeLayout()
         End If
     End Sub
+
+    ''' <summary>
+    ''' Fills one character's tab: a row per address, each a combobox of the action names that
+    ''' shows the byte at that address. Returns the addresses, in row order.
+    ''' </summary>
+    Private Function FillPanel(ByVal Panel As TableLayoutPanel, ByVal AddressList As String, ByVal ActionList As String, ByVal Handler As EventHandler) As Collection(Of AddressLabelPair)
+        Panel.SuspendLayout()
+        Panel.Controls.Clear()
+        Dim Addresses As New Collection(Of AddressLabelPair)
+        ' Each line of the resource gives one address and label, and becomes one row.
+        For Each Str As String In Split(AddressList, vbCrLf)
+            Addresses.Add(New AddressLabelPair(Str))
+        Next
+
+        For x As Integer = 0 To Addresses.Count - 1
+            '1 ComboBox
+            Dim ComboBox As New ComboBox
+            ComboBox.DropDownStyle = ComboBoxStyle.DropDownList
+            ComboBox.Dock = DockStyle.Fill
+            'Add names to comboboxes
+            With ComboBox.Items
+                ' An item's position is the byte value it stands for, so this list must keep
+                ' that order and have an entry for every byte found at these addresses.
+                .AddRange(Split(ActionList, vbCrLf))
+            End With
+            'Have the combobox represent the current value of
+            'the byte being overwriten
+            ComboBox.SelectedIndex = ObjHost.file(ObjHost.AdjustEU(Addresses(x).Address, 80))
+            ' The handler is attached only after the starting selection is set, so showing the
+            ' file's current byte does not write it back.
+            AddHandler ComboBox.SelectedIndexChanged, Handler
+            ' The combobox goes in row x, column 1, so GetRow in the handler returns the index
+            ' of its address.
+            Panel.Controls.Add(ComboBox, 1, x)
+
+            '2 Label
+            Dim Label As New Label
+            Label.Text = Addresses(x).Label + ":"
+            Label.AutoEllipsis = True
+            Label.TextAlign = ContentAlignment.BottomLeft
+            Label.Dock = DockStyle.Fill
+            Panel.Controls.Add(Label, 0, x)
+        Next
+        Panel.ResumeLayout()
+        Return Addresses
+    End Function
 
 End Class
