@@ -50,7 +50,7 @@ namespace PhysicsEditor
         void PhysicsEditor_FormClosing(object sender, FormClosingEventArgs e)
         {
             ObjHost.UncheckMenuItem(this);
-            e.Cancel = true;
+            e.Cancel = e.CloseReason == CloseReason.UserClosing;
             this.Hide();
         }
         public void Initialize(IHost host)
@@ -101,6 +101,8 @@ namespace PhysicsEditor
             {
                 this.SuspendLayout();
                 TableLayoutPanel2.SuspendLayout();
+                for (int i = TableLayoutPanel2.Controls.Count - 1; i >= 0; i--)
+                    TableLayoutPanel2.Controls[i].Dispose();
                 TableLayoutPanel2.Controls.Clear();
                 physicsmisc = new Collection<AddressLabelType>();
                 physicsmiscboxes = new Collection<TextBox>();

@@ -15,9 +15,9 @@ Public Class ActionSwitch
 
     Private Sub ActionSwitch_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ObjHost.UncheckMenuItem(Me)
-        ' Cancelling the close and hiding keeps this one form alive for the host, so the next show
-        ' rebuilds its rows from the file loaded at that time.
-        e.Cancel = True
+        ' Cancelling a user's close and hiding keeps this one form alive for the host, so the next show
+        ' rebuilds its rows from the file loaded at that time; closes for any other reason go ahead.
+        e.Cancel = e.CloseReason = CloseReason.UserClosing
         Me.Hide()
     End Sub
 
@@ -86,6 +86,9 @@ Public Class ActionSwitch
     ''' </summary>
     Private Function FillPanel(ByVal Panel As TableLayoutPanel, ByVal AddressList As String, ByVal ActionList As String, ByVal Handler As EventHandler) As Collection(Of AddressLabelPair)
         Panel.SuspendLayout()
+        For i As Integer = Panel.Controls.Count - 1 To 0 Step -1
+            Panel.Controls(i).Dispose()
+        Next
         Panel.Controls.Clear()
         Dim Addresses As New Collection(Of AddressLabelPair)
         ' Each line of the resource gives one address and label, and becomes one row.
