@@ -1,4 +1,3 @@
-using PhysicsEditor;
 namespace PhysicsEditor
 {
     [global::Microsoft.VisualBasic.CompilerServices.DesignerGenerated()]

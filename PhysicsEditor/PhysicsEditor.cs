@@ -20,7 +20,7 @@ namespace PhysicsEditor
             {
                 this = default(AddressLabelType);
                 this.address = Convert.ToUInt32(line.Split('|')[0], 16);
-                this.type = (Types)Convert.ToInt32(Enum.Parse(typeof(Types), line.Split('|')[1]));
+                this.type = (Types)Enum.Parse(typeof(Types), line.Split('|')[1]);
                 this.label = line.Split('|')[2];
                 if (line.Split('|').Length == 4)
                     this.addadj = Convert.ToInt32(line.Split('|')[3]);
@@ -43,7 +43,7 @@ namespace PhysicsEditor
         public PhysicsEditor()
         {
             this.FormClosing += new FormClosingEventHandler(this.PhysicsEditor_FormClosing);
-            this.VisibleChanged += new EventHandler(this.PhysicsEditor_Load);
+            this.VisibleChanged += new EventHandler(this.PhysicsEditor_VisibleChanged);
             this.InitializeComponent();
         }
 
@@ -74,12 +74,12 @@ namespace PhysicsEditor
                     case Types.Word:
                         break;
                     case Types.DWord:
-                        newitem.TextChanged += (sender, e) => TextBox_TextChanged_M_DWord((TextBox)sender, (EventArgs)e);
-                        newitem.KeyDown += (sender, e) => TextBox_KeyDown_M_DWord((TextBox)sender, (KeyEventArgs)e);
+                        newitem.TextChanged += (sender, e) => TextBox_TextChanged_Main_DWord((TextBox)sender, e);
+                        newitem.KeyDown += (sender, e) => TextBox_KeyDown_Main_DWord((TextBox)sender, e);
                         break;
                     case Types.Float:
-                        newitem.TextChanged += (sender, e) => TextBox_TextChanged_M_Float((TextBox)sender, (EventArgs)e);
-                        newitem.KeyDown += (sender, e) => TextBox_KeyDown_M_Float((TextBox)sender, (KeyEventArgs)e);
+                        newitem.TextChanged += (sender, e) => TextBox_TextChanged_Main_Float((TextBox)sender, e);
+                        newitem.KeyDown += (sender, e) => TextBox_KeyDown_Main_Float((TextBox)sender, e);
                         break;
                 }
                 physicsmainboxes.Add(newitem);
@@ -95,7 +95,7 @@ namespace PhysicsEditor
             ComboBox1.SelectedIndex = 0;
         }
 
-        void PhysicsEditor_Load(object sender, EventArgs e)
+        void PhysicsEditor_VisibleChanged(object sender, EventArgs e)
         {
             if (this.Visible)
             {
@@ -125,13 +125,13 @@ namespace PhysicsEditor
                             break;
                         case Types.DWord:
                             newitem.Text = Convert.ToString(BitConverter.ToInt32(ObjHost.file, (int)ObjHost.AdjustEU(physicsmisc[i].address, physicsmisc[i].addadj)));
-                            newitem.TextChanged += (s, args) => TextBox_TextChanged_2_DWord((TextBox)s, (EventArgs)args);
-                            newitem.KeyDown += (s, args) => TextBox_KeyDown_2_DWord((TextBox)s, (KeyEventArgs)args);
+                            newitem.TextChanged += (s, args) => TextBox_TextChanged_Misc_DWord((TextBox)s, args);
+                            newitem.KeyDown += (s, args) => TextBox_KeyDown_Misc_DWord((TextBox)s, args);
                             break;
                         case Types.Float:
                             newitem.Text = Convert.ToString(BitConverter.ToSingle(ObjHost.file, (int)ObjHost.AdjustEU(physicsmisc[i].address, physicsmisc[i].addadj)));
-                            newitem.TextChanged += (s, args) => TextBox_TextChanged_2_Float((TextBox)s, (EventArgs)args);
-                            newitem.KeyDown += (s, args) => TextBox_KeyDown_2_Float((TextBox)s, (KeyEventArgs)args);
+                            newitem.TextChanged += (s, args) => TextBox_TextChanged_Misc_Float((TextBox)s, args);
+                            newitem.KeyDown += (s, args) => TextBox_KeyDown_Misc_Float((TextBox)s, args);
                             break;
                     }
                     physicsmiscboxes.Add(newitem);
@@ -149,7 +149,7 @@ namespace PhysicsEditor
             }
         }
         #region "Generic textbox events"
-        void TextBox_TextChanged_M_DWord(TextBox sender, EventArgs e)
+        void TextBox_TextChanged_Main_DWord(TextBox sender, EventArgs e)
         {
             if (ObjHost.isDWord(sender.Text))
             {
@@ -161,7 +161,7 @@ namespace PhysicsEditor
                 physicsmainboxes[TableLayoutPanel1.GetRow(sender) - 1].BackColor = Color.Salmon;
             }
         }
-        void TextBox_KeyDown_M_DWord(TextBox sender, KeyEventArgs e)
+        void TextBox_KeyDown_Main_DWord(TextBox sender, KeyEventArgs e)
         {
             switch (e.KeyCode)
             {
@@ -179,7 +179,7 @@ namespace PhysicsEditor
                     break;
             }
         }
-        void TextBox_TextChanged_M_Float(TextBox sender, EventArgs e)
+        void TextBox_TextChanged_Main_Float(TextBox sender, EventArgs e)
         {
             if (ObjHost.isFloat(sender.Text))
             {
@@ -191,7 +191,7 @@ namespace PhysicsEditor
                 physicsmainboxes[TableLayoutPanel1.GetRow(sender) - 1].BackColor = Color.Salmon;
             }
         }
-        void TextBox_KeyDown_M_Float(TextBox sender, KeyEventArgs e)
+        void TextBox_KeyDown_Main_Float(TextBox sender, KeyEventArgs e)
         {
             switch (e.KeyCode)
             {
@@ -209,7 +209,7 @@ namespace PhysicsEditor
                     break;
             }
         }
-        void TextBox_TextChanged_2_DWord(TextBox sender, EventArgs e)
+        void TextBox_TextChanged_Misc_DWord(TextBox sender, EventArgs e)
         {
             if (ObjHost.isDWord(sender.Text))
             {
@@ -221,7 +221,7 @@ namespace PhysicsEditor
                 physicsmiscboxes[TableLayoutPanel2.GetRow(sender)].BackColor = Color.Salmon;
             }
         }
-        void TextBox_KeyDown_2_DWord(TextBox sender, KeyEventArgs e)
+        void TextBox_KeyDown_Misc_DWord(TextBox sender, KeyEventArgs e)
         {
             switch (e.KeyCode)
             {
@@ -239,7 +239,7 @@ namespace PhysicsEditor
                     break;
             }
         }
-        void TextBox_TextChanged_2_Float(TextBox sender, EventArgs e)
+        void TextBox_TextChanged_Misc_Float(TextBox sender, EventArgs e)
         {
             if (ObjHost.isFloat(sender.Text))
             {
@@ -251,7 +251,7 @@ namespace PhysicsEditor
                 physicsmiscboxes[TableLayoutPanel2.GetRow(sender)].BackColor = Color.Salmon;
             }
         }
-        void TextBox_KeyDown_2_Float(TextBox sender, KeyEventArgs e)
+        void TextBox_KeyDown_Misc_Float(TextBox sender, KeyEventArgs e)
         {
             switch (e.KeyCode)
             {
