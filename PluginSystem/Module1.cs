@@ -27,7 +27,7 @@ namespace PluginSystem
 			{
 				// Each entry is read by its own offset and length, so entries need not lie in
 				// order.
-				var entrydata = Extensions.StreamReaderExtensions.ReadBytes(s, (long)entry.Offset, entry.Length);
+				var entrydata = Extensions.StreamReaderExtensions.ReadBytes(s, entry.Offset, entry.Length);
 
 				var vrfile = new VrSharp.VrFile(entrydata);
 
@@ -52,12 +52,12 @@ namespace PluginSystem
         /// <summary>
         /// Draws an image in its original size, without scaling it to the window size.
         /// </summary>
-        /// <param name="a">the graphics instance to draw on</param>
+        /// <param name="g">the graphics instance to draw on</param>
         /// <param name="image">the image being painted</param>
-        public static void DrawImageOriginalSize(Graphics a, Image image, int x, int y)
+        public static void DrawImageOriginalSize(Graphics g, Image image, int x, int y)
         {
             // Passing the image's own width and height stops DrawImage from scaling by resolution.
-            a.DrawImage(image, x, y, image.Width, image.Height);
+            g.DrawImage(image, x, y, image.Width, image.Height);
 
         }
     }
